@@ -30,7 +30,6 @@ Namespace Global.Microsoft.SharePoint.Client
                 End If
                 items.Fill(XDocument.Load(file).Root.Elements())
             Next
-            loaded.Clear()
         End Sub
     End Class
 
@@ -71,7 +70,6 @@ Namespace Global.Microsoft.SharePoint.Client
         End Sub
 
         Friend Sub Fill(elements As IEnumerable(Of XElement))
-            items.Clear()
             For Each element As XElement In elements
                 items.Add(New ListItem(element))
             Next
@@ -102,7 +100,6 @@ Namespace Global.Microsoft.SharePoint.Client
         Default Public ReadOnly Property Item(fieldName As String) As Object
             Get
                 Dim field As XElement = fields.Element(fieldName)
-                If field Is Nothing Then Return Nothing
                 If CStr(field.Attribute("Type")) = "Number" Then Return CDbl(field)
                 Return field.Value
             End Get
