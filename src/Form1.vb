@@ -47,15 +47,16 @@ Public Class Form1
     'Client load the address data 
     Private Sub AddressList_Click(sender As Object, e As EventArgs) Handles AddressList.Click
         Dim sSiteUrl As String = "http://intranet.example/os/kpi"
-        Dim context As ClientContext = New ClientContext(sSiteUrl)
-        Dim oList As List = context.Web.Lists.GetByTitle("AddressList")
-        Dim camlQuery As CamlQuery = New CamlQuery()
-        camlQuery.ViewXml = "<View/>"
-        collListItem = oList.GetItems(camlQuery)
-        context.Load(collListItem)
-        ' This is a blocking round trip to the server. The form does not respond until the list
-        ' has loaded.
-        context.ExecuteQuery()
+        Using context As ClientContext = New ClientContext(sSiteUrl)
+            Dim oList As List = context.Web.Lists.GetByTitle("AddressList")
+            Dim camlQuery As CamlQuery = New CamlQuery()
+            camlQuery.ViewXml = "<View/>"
+            collListItem = oList.GetItems(camlQuery)
+            context.Load(collListItem)
+            ' This is a blocking round trip to the server. The form does not respond until the list
+            ' has loaded.
+            context.ExecuteQuery()
+        End Using
         table.Clear()
         table2.Clear()
         ComboBox1.Items.Clear()
@@ -73,7 +74,7 @@ Public Class Form1
         Dim arrSelectedRow As DataRow() = table2.Select("Name = '" & Replace(ComboBox1.Text, "'", "''") & "'")
         If Trim(ComboBox1.Text) = "" Then
         Else
-            If Not arrSelectedRow Is Nothing AndAlso arrSelectedRow.Length > 0 Then
+            If Not arrSelectedRow Is Nothing AndAlso arrSelectedRow.Length > 0 AndAlso Not IsDBNull(arrSelectedRow(0)(3)) AndAlso Not IsDBNull(arrSelectedRow(0)(4)) Then
                 sLat = arrSelectedRow(0)(3)
                 sLng = arrSelectedRow(0)(4)
             Else
@@ -90,13 +91,16 @@ Public Class Form1
             ' It is emptied here and refilled with the matches.
             table.Clear()
             For Each row As DataRow In table2.Rows
+                ' An employee with no latitude or longitude stored has no distance, so is left out.
+                If IsDBNull(row("Latitude")) OrElse IsDBNull(row("Longitude")) Then Continue For
                 Lat2 = row("Latitude")
                 Lon2 = row("Longitude")
                 ' Spherical law of cosines. 90 minus latitude gives the angle from the pole, and
                 ' 6371 is the Earth's mean radius in km, so d is in kilometres. For example, two
                 ' points on the equator one degree of longitude apart give acos(cos 1°) × 6371,
                 ' about 111.2 km.
-                d = Acos((Math.Cos(DegreesToRadians(90 - Lat1)) * Cos(DegreesToRadians(90 - Lat2))) + Math.Sin(DegreesToRadians(90 - Lat1)) * Sin(DegreesToRadians(90 - Lat2)) * Cos(DegreesToRadians(Lon1 - Lon2))) * 6371
+                ' Rounding can push the sum just past 1 for the same point, so it is held at 1.
+                d = Acos(Min(1, (Math.Cos(DegreesToRadians(90 - Lat1)) * Cos(DegreesToRadians(90 - Lat2))) + Math.Sin(DegreesToRadians(90 - Lat1)) * Sin(DegreesToRadians(90 - Lat2)) * Cos(DegreesToRadians(Lon1 - Lon2)))) * 6371
                 ' The limit is re-read for every row and throws if the text is not a number. The
                 ' default ".500" means half a kilometre.
                 If d <= Convert.ToDouble(TextBox1.Text) Then

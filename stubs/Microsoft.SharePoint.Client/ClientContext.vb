@@ -2,10 +2,13 @@
 ' SharePoint server: only the members that GMap3 calls. ExecuteQuery reads the items of each loaded
 ' list from <root>/<host>/<site path>/<list title>.xml, where <root> is the environment variable
 ' SHAREPOINT_SITES. The file holds one element per item with one child element per field; a field
-' with Type="Number" is read as a Double, as SharePoint gives a Number field.
+' with Type="Number" is read as a Double, as SharePoint gives a Number field, or as Nothing when
+' it is empty, as SharePoint gives a Number field with no value stored.
 Namespace Global.Microsoft.SharePoint.Client
 
     Public Class ClientContext
+        Implements IDisposable
+
         Private ReadOnly siteUrl As String
         Private ReadOnly loaded As New Generic.List(Of ListItemCollection)
 
@@ -30,6 +33,10 @@ Namespace Global.Microsoft.SharePoint.Client
                 End If
                 items.Fill(XDocument.Load(file).Root.Elements())
             Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            loaded.Clear()
         End Sub
     End Class
 
@@ -100,7 +107,7 @@ Namespace Global.Microsoft.SharePoint.Client
         Default Public ReadOnly Property Item(fieldName As String) As Object
             Get
                 Dim field As XElement = fields.Element(fieldName)
-                If CStr(field.Attribute("Type")) = "Number" Then Return CDbl(field)
+                If CStr(field.Attribute("Type")) = "Number" Then Return If(field.IsEmpty, Nothing, CType(CDbl(field), Object))
                 Return field.Value
             End Get
         End Property
